@@ -47,6 +47,8 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' Under Mono a tray icon left for the finalizer keeps the process from ending.
+        NotifyIcon1.Dispose()
         Application.Exit()
     End Sub
 
@@ -70,6 +72,7 @@ Public Class Form1
         ' reapplied on restart.
         tb_index.Text = Rufton_cb1.SelectedIndex
         My.Settings.Save()
+        NotifyIcon1.Dispose()
         Application.Restart()
     End Sub
 
@@ -129,7 +132,8 @@ Public Class Form1
                     ' control's UI thread.
                     Rufton_cb1.Invoke(New dlgrufton_play(AddressOf rufton_play))
                     If cb_openbrowser.Checked = False Then
-                        NotifyIcon1.ShowBalloonTip(30)
+                        ' The balloon window must be made on the UI thread too, or Mono never paints it.
+                        Me.Invoke(New MethodInvoker(Sub() NotifyIcon1.ShowBalloonTip(30)))
                     Else
                         Dim process As New System.Diagnostics.Process
                         If browser = 1 Then
