@@ -74,12 +74,16 @@ Public Class Form1Tests
             Dim data = Encoding.ASCII.GetBytes(text)
             c.Send(data, data.Length, "127.0.0.1", 32000)
         End Using
+        Return WaitFor(Function() f.lastDate <> before, waitMs)
+    End Function
+
+    Private Shared Function WaitFor(condition As Func(Of Boolean), waitMs As Integer) As Boolean
         Dim sw = Stopwatch.StartNew()
-        While sw.ElapsedMilliseconds < waitMs
-            If f.lastDate <> before Then Return True
+        While Not condition()
+            If sw.ElapsedMilliseconds >= waitMs Then Return False
             Thread.Sleep(20)
         End While
-        Return False
+        Return True
     End Function
 
     Private Function Press(box As TextBox, key As Char) As Boolean
@@ -102,10 +106,7 @@ Public Class Form1Tests
         Dim start = Date.Now
         Assert.True(Ring("127.0.0.1_tuer_000FF", 5000))
         Assert.True(f.lastDate >= start)
-        Dim sw = Stopwatch.StartNew()
-        While Not File.ReadAllText(fx.BrowserLog).Contains("firefox.exe http://127.0.0.1") AndAlso sw.ElapsedMilliseconds < 5000
-            Thread.Sleep(20)
-        End While
+        WaitFor(Function() File.ReadAllText(fx.BrowserLog).Contains("firefox.exe http://127.0.0.1"), 5000)
         Assert.Contains("firefox.exe http://127.0.0.1" & vbLf, File.ReadAllText(fx.BrowserLog))
     End Sub
 
