@@ -34,9 +34,9 @@ Public Class Form1
         Me.port = 32000
 
 
-        ' Each part goes through Int16 so "010" becomes "10". The result is compared as text with
-        ' incoming notices, so its exact form matters.
-        Me.tcsserver = Convert.ToInt16(TextIP1.Text) & "." & Convert.ToInt16(TextIP2.Text) & "." & Convert.ToInt16(TextIP3.Text) & "." & Convert.ToInt16(TextIP4.Text)
+        ' Each part goes through Val so "010" becomes "10" and an empty field becomes "0". The result
+        ' is compared as text with incoming notices, so its exact form matters.
+        Me.tcsserver = Val(TextIP1.Text) & "." & Val(TextIP2.Text) & "." & Val(TextIP3.Text) & "." & Val(TextIP4.Text)
 
         Me.Hide()
         ' port, tcsserver and browser must be set before the worker starts, because it reads them.
@@ -100,6 +100,7 @@ Public Class Form1
         End If
         process.StartInfo.Arguments = "http://" & tcsserver
         process.Start()
+        process.Dispose()
     End Sub
 
     Private Sub NotifyIcon1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotifyIcon1.DoubleClick
@@ -142,7 +143,13 @@ Public Class Form1
                             process.StartInfo.FileName = "IExplore.exe"
                         End If
                         process.StartInfo.Arguments = "http://" & Me.tcsserver
-                        process.Start()
+                        Try
+                            process.Start()
+                        Catch ex As Exception
+                            ' No browser chosen or found: the tone has rung, and the worker must keep listening.
+                        Finally
+                            process.Dispose()
+                        End Try
                     End If
 
 

@@ -24,7 +24,7 @@ Partial Public Class Seriennummer
     Public Function hexsn() As String
         
         'Sn als Hex-Wert ausgeben
-        Dim hexstr As String = Hex(Convert.ToInt64(Text))
+        Dim hexstr As String = Hex(Convert.ToInt64(Val(Text)))
         Dim len As Int32 = hexstr.Length
         ' Left-pads to five hex digits: "255" gives "FF", then "00000FF".Substring(2, 5) =
         ' "000FF".

@@ -28,7 +28,8 @@ Public Class Form1Fixture
         Next
         Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
         With Global.NorriLin.My.MySettings.Default
-            .IP1 = "127" : .IP2 = "000" : .IP3 = "0" : .IP4 = "01"
+            ' Ein leeres Feld zählt als 0.
+            .IP1 = "127" : .IP2 = "000" : .IP3 = "" : .IP4 = "01"
             .Firefox = True : .InternetExplorer = False : .openBrowser = True
             .AlleRufe = True : .Seriennummer = "255" : .ton = "3"
         End With
@@ -42,6 +43,7 @@ Public Class Form1Fixture
             Form = Application.OpenForms.OfType(Of Form1)().FirstOrDefault()
             Thread.Sleep(20)
         End While
+        Assert.True(Form?.client IsNot Nothing, "Form1 hat den Empfänger nicht gestartet")
         ' Die Ruftöne liegen nicht neben dem Testhost; ohne Auswahl spielt rufton_cb nichts.
         StartTone = Form.Invoke(Function() Form.Rufton_cb1.SelectedIndex)
         Form.Invoke(Sub() Form.Rufton_cb1.SelectedIndex = -1)
@@ -108,6 +110,17 @@ Public Class Form1Tests
         Assert.True(f.lastDate >= start)
         WaitFor(Function() File.ReadAllText(fx.BrowserLog).Contains("firefox.exe http://127.0.0.1"), 5000)
         Assert.Contains("firefox.exe http://127.0.0.1" & vbLf, File.ReadAllText(fx.BrowserLog))
+
+        ' Ohne startbaren Browser hört der Empfänger weiter auf Rufe.
+        f.browser = 0
+        Try
+            For i = 1 To 2
+                f.lastDate = Date.Now.AddSeconds(-10)
+                Assert.True(Ring("127.0.0.1_tuer_000FF", 5000))
+            Next
+        Finally
+            f.browser = 1
+        End Try
     End Sub
 
     <Fact>
@@ -142,6 +155,8 @@ Public Class Form1Tests
                 Assert.False(f.Invoke(Function() Press(box, "7"c)), box.Name)
                 Assert.False(f.Invoke(Function() Press(box, ChrW(8))), box.Name)
             Next
+            f.Invoke(Sub() f.tb_sn.Text = "")
+            Assert.Equal("00000", f.Invoke(Function() f.tb_sn.hexsn()))
             f.Invoke(Sub()
                          f.tb_sn.Text = ""
                          GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tb_sn, {EventArgs.Empty})
