@@ -157,10 +157,7 @@ Public Class Form1Tests
             Next
             f.Invoke(Sub() f.tb_sn.Text = "")
             Assert.Equal("00000", f.Invoke(Function() f.tb_sn.hexsn()))
-            f.Invoke(Sub()
-                         f.tb_sn.Text = ""
-                         GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tb_sn, {EventArgs.Empty})
-                     End Sub)
+            f.Invoke(Sub() GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.tb_sn, {EventArgs.Empty}))
             Assert.Equal("0", f.Invoke(Function() f.tb_sn.Text))
             f.Invoke(Sub() f.tb_sn.Text = "255")
             Assert.Equal("000FF", f.Invoke(Function() f.tb_sn.hexsn()))
