@@ -58,7 +58,7 @@ Public Class Form1
     ''' <summary>
     ''' Only the digits 0-9 and backspace are accepted.
     ''' </summary>
-    Private Sub TextPort_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextIP1.KeyPress, TextIP2.KeyPress, TextIP3.KeyPress, TextIP4.KeyPress
+    Private Sub TextIP_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextIP1.KeyPress, TextIP2.KeyPress, TextIP3.KeyPress, TextIP4.KeyPress
         Dim Code = Asc(e.KeyChar)
         If Code < 48 OrElse Code > 57 Then
             If Not Code = 8 Then
@@ -162,7 +162,7 @@ Public Class Form1
         rufton_play()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_nursn.CheckedChanged
+    Private Sub cb_nursn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_nursn.CheckedChanged
         If cb_nursn.Checked = True Then
             lbl_sn.Visible = True
             tb_sn.Visible = True
