@@ -110,20 +110,20 @@ Public Class Form1
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Me.client = New UdpClient(port)
         Me.receivePoint = New IPEndPoint(New IPAddress(0), 0)
-        Dim erstevon As Boolean = False
+        Dim rufPasst As Boolean = False
         While True
             Dim received As Byte() = Me.client.Receive(Me.receivePoint)
 
             If cb_nursn.Checked = True Then
                 ' Prefix match on the ASCII text. With a serial number the door must follow
                 ' "_tuer_" exactly.
-                erstevon = System.Text.Encoding.ASCII.GetString(received).StartsWith(Me.tcsserver & "_tuer_" & tb_sn.hexsn())
+                rufPasst = System.Text.Encoding.ASCII.GetString(received).StartsWith(Me.tcsserver & "_tuer_" & tb_sn.hexsn())
             Else
                 ' Without the serial filter, any text after "_tuer" matches.
-                erstevon = System.Text.Encoding.ASCII.GetString(received).StartsWith(Me.tcsserver & "_tuer")
+                rufPasst = System.Text.Encoding.ASCII.GetString(received).StartsWith(Me.tcsserver & "_tuer")
             End If
 
-            If erstevon = True Then
+            If rufPasst = True Then
                 ' Notices arriving within 5 seconds of the last accepted ring are ignored.
                 ' lastDate starts at construction time, so rings in the first seconds after start
                 ' are dropped too.
