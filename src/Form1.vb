@@ -18,10 +18,9 @@ Public Class Form1
     Public ton As Boolean
     Public tcsserver As String
     Function DiffSeconds(ByVal d1 As Date, ByVal d2 As Date) As Long
-        Dim diff As Long = d1.Ticks - d2.Ticks
         ' A tick is 100 ns, so 1e7 ticks make a second. Convert.ToInt64 rounds, so 52,000,000
         ' ticks give 5, which does not pass "> 5".
-        Return Convert.ToInt64(diff / (10 ^ 7)) '1e7
+        Return Convert.ToInt64((d1.Ticks - d2.Ticks) / TimeSpan.TicksPerSecond)
     End Function
     Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Rufton_cb1.init()
@@ -109,7 +108,7 @@ Public Class Form1
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Me.client = New UdpClient(port)
-        Me.receivePoint = New IPEndPoint(New IPAddress(0), 0)
+        Me.receivePoint = New IPEndPoint(IPAddress.Any, 0)
         Dim rufPasst As Boolean = False
         While True
             Dim received As Byte() = Me.client.Receive(Me.receivePoint)
