@@ -25,10 +25,9 @@ Partial Public Class Seriennummer
         
         'Sn als Hex-Wert ausgeben
         Dim hexstr As String = Hex(Convert.ToInt64(Val(Text)))
-        Dim len As Int32 = hexstr.Length
         ' Left-pads to five hex digits: "255" gives "FF", then "00000FF".Substring(2, 5) =
         ' "000FF".
-        Return ("00000" + hexstr).Substring(len, 5)
+        Return ("00000" + hexstr).Substring(hexstr.Length, 5)
         
     End Function
     
